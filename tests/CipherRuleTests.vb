@@ -1,25 +1,19 @@
 Public Class CipherRuleTests
     Inherits MainWindowTest
 
-    <Fact>
-    Public Sub CaseOfTextAndKeyDoesNotMatter()
-        Assert.Equal("LXFOPVEFRNHR", Run("attack AT DAWN", "lemonLEMONle"))
-        Window.RadioButton2.PerformClick()
-        Assert.Equal("attackatdawn", Run("lxfopvEFRNHR", "LEMONlemonLE"))
-    End Sub
-
-    <Fact>
-    Public Sub LettersWrapAroundTheAlphabet()
-        Assert.Equal("ABZ", Run("ZYZ", "BDA"))
-        Window.RadioButton2.PerformClick()
-        Assert.Equal("zyz", Run("ABZ", "BDA"))
-    End Sub
-
-    <Fact>
-    Public Sub SpacesDigitsAndListedPunctuationAreStrippedFromTextAndKey()
-        Dim noise = " .,?!'1234567890-_=+"
-        Assert.Equal("LXF", Run("a" & noise & "tt", "L" & noise & "EM"))
-        Window.RadioButton2.PerformClick()
-        Assert.Equal("att", Run(noise & "LXF", "LE" & noise & "M"))
+    ''' <summary>
+    ''' In both directions: case is ignored, letters wrap past Z and below A, and spaces, digits and
+    ''' the listed punctuation are stripped from text and key alike.
+    ''' </summary>
+    <Theory>
+    <InlineData(False, "attack AT DAWN", "lemonLEMONle", "LXFOPVEFRNHR")>
+    <InlineData(True, "lxfopvEFRNHR", "LEMONlemonLE", "attackatdawn")>
+    <InlineData(False, "ZYZ", "BDA", "ABZ")>
+    <InlineData(True, "ABZ", "BDA", "zyz")>
+    <InlineData(False, "a .,?!'1234567890-_=+tt", "L .,?!'1234567890-_=+EM", "LXF")>
+    <InlineData(True, " .,?!'1234567890-_=+LXF", "LE .,?!'1234567890-_=+M", "att")>
+    Public Sub LettersAreShiftedByTheKey(decrypt As Boolean, text As String, key As String, expected As String)
+        If decrypt Then Window.RadioButton2.PerformClick()
+        Assert.Equal(expected, Run(text, key))
     End Sub
 End Class

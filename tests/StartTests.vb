@@ -12,7 +12,7 @@ Public Class StartTests
                     Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --name ""^Lantetia Text Encryptionator"" getwindowname") With {.UseShellExecute = False, .RedirectStandardOutput = True})
                     title = search.StandardOutput.ReadToEnd().Trim()
                     search.WaitForExit()
-                    If title <> "" Then Exit For
+                    If title = expected Then Exit For
                 Next
                 Assert.Equal(expected, title)
             Finally

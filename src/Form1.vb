@@ -645,6 +645,7 @@ Public Class Form1
             write = System.IO.File.AppendText(SaveFileDialog1.FileName)
             write.Write(RichTextBox3.Text)
             write.Flush()
+            write.Close()
         Catch ex As Exception
 
         End Try
@@ -697,6 +698,7 @@ Public Class Form1
             write = System.IO.File.AppendText(SaveFileDialog1.FileName)
             write.Write(RichTextBox3.Text)
             write.Flush()
+            write.Close()
         Catch ex As Exception
 
         End Try
@@ -791,6 +793,7 @@ Public Class Form1
             write = System.IO.File.AppendText(SaveFileDialog1.FileName)
             write.Write(RichTextBox2.Text)
             write.Flush()
+            write.Close()
         Catch ex As Exception
 
         End Try
@@ -807,6 +810,7 @@ Public Class Form1
             write = System.IO.File.AppendText(SaveFileDialog1.FileName)
             write.Write(RichTextBox2.Text)
             write.Flush()
+            write.Close()
         Catch ex As Exception
 
         End Try

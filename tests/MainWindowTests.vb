@@ -63,17 +63,18 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub SaveEntriesAppendToTheChosenFile()
-        Window.RichTextBox3.Text = "output"
-        Window.RichTextBox2.Text = "KEY"
-        Dim entries = {(Sub() Window.Button5.PerformClick(), "out.txt", "output"),
-                       (Sub() Window.SaveFileToolStripMenuItem.PerformClick(), "out.txt", "output"),
-                       (Sub() Window.Button10.PerformClick(), "a.key", "KEY"),
-                       (Sub() Window.SaveKeyToolStripMenuItem.PerformClick(), "a.key", "KEY")}
+    Public Sub SaveEntriesAppendToTheChosenFileEachTime()
+        Dim entries = {(Sub() Window.Button5.PerformClick(), "out.txt", Window.RichTextBox3),
+                       (Sub() Window.SaveFileToolStripMenuItem.PerformClick(), "out.txt", Window.RichTextBox3),
+                       (Sub() Window.Button10.PerformClick(), "a.key", Window.RichTextBox2),
+                       (Sub() Window.SaveKeyToolStripMenuItem.PerformClick(), "a.key", Window.RichTextBox2)}
         For Each entry In entries
             Dim file = TempFile(entry.Item2, "old ")
-            ChooseFile(entry.Item1, file)
-            Assert.Equal("old " & entry.Item3, IO.File.ReadAllText(file))
+            For Each saved In {"first ", "second"}
+                entry.Item3.Text = saved
+                ChooseFile(entry.Item1, file)
+            Next
+            Assert.Equal("old first second", IO.File.ReadAllText(file))
         Next
     End Sub
 

@@ -49,9 +49,9 @@ Public Class Form1
             MsgBox("A field is empty.", vbInformation)
             Exit Sub
         End If
-        ' Only spaces and the characters listed below are removed; letters with accents, line
-        ' breaks and every other symbol pass through. Text and key are stripped the same way so
-        ' that their positions line up.
+        ' Spaces and the characters listed below are removed, and then every other character that
+        ' is not a letter from A to Z, such as letters with accents and line breaks. Text and key
+        ' are stripped the same way so that their positions line up.
         temp1 = Replace(RichTextBox1.Text, " ", "")
         temp2 = Replace(RichTextBox2.Text, " ", "")
 
@@ -74,6 +74,7 @@ Public Class Form1
         temp1 = Replace(temp1, "_", "")
         temp1 = Replace(temp1, "=", "")
         temp1 = Replace(temp1, "+", "")
+        temp1 = System.Text.RegularExpressions.Regex.Replace(temp1, "[^A-Za-z]", "")
 
         temp2 = Replace(temp2, ".", "")
         temp2 = Replace(temp2, ",", "")
@@ -94,13 +95,18 @@ Public Class Form1
         temp2 = Replace(temp2, "_", "")
         temp2 = Replace(temp2, "=", "")
         temp2 = Replace(temp2, "+", "")
+        temp2 = System.Text.RegularExpressions.Regex.Replace(temp2, "[^A-Za-z]", "")
+
+        ' Each text letter needs a key letter of its own.
+        If temp2.Length < temp1.Length Then
+            MsgBox("The key is shorter than the text.", vbInformation)
+            Exit Sub
+        End If
 
         If RadioButton1.Checked = True Then
 
             Dim i As Long
-            ' Characters not in the strip list, such as line breaks, tabs or other symbols, still
-            ' count as positions. No branch below matches them, so charnum keeps its previous
-            ' value, and an output letter is still written for that position.
+            ' Only letters are left after stripping, so a branch below matches every position.
             For i = 1 To temp1.Length
                 temp4 = Mid(temp1, i, 1)
                 If temp4 = "a" Or temp4 = "A" Then
@@ -157,10 +163,8 @@ Public Class Form1
                     charnum = 25
                 End If
 
-                ' Takes the key letter at the same position i as the text letter. When the key is
-                ' shorter than the text, Mid returns an empty string past its end. No branch then
-                ' matches, and keynum keeps the value from the previous position, or from the
-                ' previous run.
+                ' Takes the key letter at the same position i as the text letter. The key is at
+                ' least as long as the text, so there is always one.
                 temp4 = Mid(temp2, i, 1)
 
                 If temp4 = "a" Or temp4 = "A" Then
@@ -293,8 +297,7 @@ Public Class Form1
         ElseIf RadioButton2.Checked = True Then
 
             Dim i As Long
-            ' The same position rules as the encrypt loop apply. Unmatched characters reuse the
-            ' previous charnum or keynum and still produce an output letter.
+            ' The same position rules as the encrypt loop apply.
             For i = 1 To temp1.Length
                 temp4 = Mid(temp1, i, 1)
                 If temp4 = "a" Or temp4 = "A" Then
@@ -603,12 +606,13 @@ Public Class Form1
         ' Every failure ends in the empty Catch and leaves the box as it was, including the
         ' failure caused by a cancelled dialog.
         Try
-            OpenFileDialog1.OpenFile()
+            OpenFileDialog1.OpenFile().Close()
 
             Dim read As System.IO.StreamReader
             ' File.OpenText reads the file as UTF-8 text.
             read = System.IO.File.OpenText(OpenFileDialog1.FileName)
             RichTextBox1.Text = read.ReadToEnd()
+            read.Close()
         Catch ex As Exception
 
         End Try
@@ -622,11 +626,12 @@ Public Class Form1
         OpenFileDialog1.ShowDialog(Me)
 
         Try
-            OpenFileDialog1.OpenFile()
+            OpenFileDialog1.OpenFile().Close()
 
             Dim read As System.IO.StreamReader
             read = System.IO.File.OpenText(OpenFileDialog1.FileName)
             RichTextBox2.Text = read.ReadToEnd()
+            read.Close()
         Catch ex As Exception
 
         End Try
@@ -641,13 +646,14 @@ Public Class Form1
         Try
             Dim write As System.IO.StreamWriter
             ' AppendText creates the file if it does not exist; otherwise it writes after the
-            ' existing content. A cancelled dialog makes this call fail, and nothing is written.
+            ' existing content. A cancelled dialog makes this call fail, and nothing is written;
+            ' any other failure is reported.
             write = System.IO.File.AppendText(SaveFileDialog1.FileName)
             write.Write(RichTextBox3.Text)
             write.Flush()
             write.Close()
         Catch ex As Exception
-
+            If SaveFileDialog1.FileName <> "" Then MsgBox("The file could not be saved. " & ex.Message, vbExclamation)
         End Try
     End Sub
 
@@ -659,11 +665,12 @@ Public Class Form1
         OpenFileDialog1.ShowDialog(Me)
 
         Try
-            OpenFileDialog1.OpenFile()
+            OpenFileDialog1.OpenFile().Close()
 
             Dim read As System.IO.StreamReader
             read = System.IO.File.OpenText(OpenFileDialog1.FileName)
             RichTextBox1.Text = read.ReadToEnd()
+            read.Close()
         Catch ex As Exception
 
         End Try
@@ -677,11 +684,12 @@ Public Class Form1
         OpenFileDialog1.ShowDialog(Me)
 
         Try
-            OpenFileDialog1.OpenFile()
+            OpenFileDialog1.OpenFile().Close()
 
             Dim read As System.IO.StreamReader
             read = System.IO.File.OpenText(OpenFileDialog1.FileName)
             RichTextBox2.Text = read.ReadToEnd()
+            read.Close()
         Catch ex As Exception
 
         End Try
@@ -700,7 +708,7 @@ Public Class Form1
             write.Flush()
             write.Close()
         Catch ex As Exception
-
+            If SaveFileDialog1.FileName <> "" Then MsgBox("The file could not be saved. " & ex.Message, vbExclamation)
         End Try
     End Sub
 
@@ -795,7 +803,7 @@ Public Class Form1
             write.Flush()
             write.Close()
         Catch ex As Exception
-
+            If SaveFileDialog1.FileName <> "" Then MsgBox("The file could not be saved. " & ex.Message, vbExclamation)
         End Try
     End Sub
 
@@ -812,14 +820,13 @@ Public Class Form1
             write.Flush()
             write.Close()
         Catch ex As Exception
-
+            If SaveFileDialog1.FileName <> "" Then MsgBox("The file could not be saved. " & ex.Message, vbExclamation)
         End Try
     End Sub
 
     ''' <summary>
     ''' Loads any file, strips it the same way Button1 does, and puts the result in the key box. If
-    ''' reading fails, temp3 keeps the content left by the previous call, and that content is
-    ''' stripped instead.
+    ''' the dialog is cancelled or reading fails, the key box is left as it was.
     ''' </summary>
     Private Sub NewKeyFromFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewKeyFromFileToolStripMenuItem.Click
         Dim OpenFileDialog1 As New OpenFileDialog
@@ -829,13 +836,14 @@ Public Class Form1
         OpenFileDialog1.ShowDialog(Me)
 
         Try
-            OpenFileDialog1.OpenFile()
+            OpenFileDialog1.OpenFile().Close()
 
             Dim read As System.IO.StreamReader
             read = System.IO.File.OpenText(OpenFileDialog1.FileName)
             temp3 = read.ReadToEnd()
+            read.Close()
         Catch ex As Exception
-
+            Exit Sub
         End Try
 
         temp3 = Replace(temp3, " ", "")
@@ -963,8 +971,13 @@ Public Class Form1
     Private Sub RichTextBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles RichTextBox1.DragDrop
         Dim files() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
         Dim read As System.IO.StreamReader
-        read = System.IO.File.OpenText(files(0))
-        RichTextBox1.Text = read.ReadToEnd()
+        Try
+            read = System.IO.File.OpenText(files(0))
+            RichTextBox1.Text = read.ReadToEnd()
+            read.Close()
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     ''' <summary>
@@ -1055,8 +1068,13 @@ Public Class Form1
     Private Sub RichTextBox2_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles RichTextBox2.DragDrop
         Dim files() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
         Dim read As System.IO.StreamReader
-        read = System.IO.File.OpenText(files(0))
-        RichTextBox2.Text = read.ReadToEnd()
+        Try
+            read = System.IO.File.OpenText(files(0))
+            RichTextBox2.Text = read.ReadToEnd()
+            read.Close()
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub RichTextBox2_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles RichTextBox2.DragEnter

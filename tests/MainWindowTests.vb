@@ -18,9 +18,10 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub AnEmptyFieldIsReportedWithNoOutput()
-        For Each pair In {({"", "KEY"}), ({"TEXT", ""})}
-            Assert.Equal("A field is empty.", Message(Sub() Run(pair(0), pair(1))))
+    Public Sub AnEmptyFieldOrAShortKeyIsReportedWithNoOutput()
+        For Each c In {({"", "KEY", "A field is empty."}), ({"TEXT", "", "A field is empty."}),
+                       ({"TEXT", "K E Y!", "The key is shorter than the text."})}
+            Assert.Equal(c(2), Message(Sub() Run(c(0), c(1))))
             Assert.Equal("", Window.RichTextBox3.Text)
         Next
     End Sub
@@ -63,26 +64,33 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub SaveEntriesAppendToTheChosenFileEachTime()
+    Public Sub SaveEntriesAppendToTheChosenFileEachTimeOrReportAFailure()
         Dim entries = {(Sub() Window.Button5.PerformClick(), "out.txt", Window.RichTextBox3),
                        (Sub() Window.SaveFileToolStripMenuItem.PerformClick(), "out.txt", Window.RichTextBox3),
                        (Sub() Window.Button10.PerformClick(), "a.key", Window.RichTextBox2),
                        (Sub() Window.SaveKeyToolStripMenuItem.PerformClick(), "a.key", Window.RichTextBox2)}
         For Each entry In entries
             Dim file = TempFile(entry.Item2, "old ")
+            Assert.Null(ChooseFile(entry.Item1, Nothing))
             For Each saved In {"first ", "second"}
                 entry.Item3.Text = saved
                 ChooseFile(entry.Item1, file)
             Next
+            Using IO.File.Open(file, FileMode.Open, FileAccess.Read, FileShare.None)
+                Assert.StartsWith("The file could not be saved.", ChooseFile(entry.Item1, file))
+            End Using
             Assert.Equal("old first second", IO.File.ReadAllText(file))
         Next
     End Sub
 
     <Fact>
-    Public Sub NewKeyFromFileReplacesTheKeyWithTheStrippedText()
+    Public Sub NewKeyFromFileReplacesTheKeyWithTheStrippedTextUnlessCancelled()
         Window.RichTextBox2.Text = "old"
         ChooseFile(Sub() Window.NewKeyFromFileToolStripMenuItem.PerformClick(), TempFile("k.txt", "Go 2 it, now! (x)"))
         Assert.Equal("Goitnow(x)", Window.RichTextBox2.Text)
+        Window.RichTextBox2.Text = "old"
+        ChooseFile(Sub() Window.NewKeyFromFileToolStripMenuItem.PerformClick(), Nothing)
+        Assert.Equal("old", Window.RichTextBox2.Text)
     End Sub
 
     <Fact>

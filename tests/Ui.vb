@@ -36,18 +36,25 @@ Module Ui
     Function Message(click As Action) As String
         Dim box = Answer(click, Sub(f) Press(f, "OK"))
         If box Is Nothing Then Return Nothing
+        Return MessageText(box)
+    End Function
+
+    Function MessageText(box As Form) As String
         Return CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
     End Function
 
     ''' <summary>
     ''' Answers the file dialog that click opens with path, or cancels it when path is Nothing; a
-    ''' prompt to replace the file is answered OK.
+    ''' prompt to replace the file, or any other message, is answered OK. Returns the text of the
+    ''' last message; Nothing when none.
     ''' </summary>
-    Sub ChooseFile(click As Action, path As String)
+    Function ChooseFile(click As Action, path As String) As String
+        Dim said As String = Nothing
         Dim dialog = Answer(click,
             Sub(f)
                 Dim name = Controls(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
                 If name Is Nothing Then
+                    said = MessageText(f)
                     Press(f, "OK")
                 ElseIf path Is Nothing Then
                     Press(f, "Cancel")
@@ -57,7 +64,8 @@ Module Ui
                 End If
             End Sub)
         Assert.NotNull(dialog)
-    End Sub
+        Return said
+    End Function
 
     Sub Press(form As Form, text As String)
         Controls(form).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
